@@ -701,7 +701,7 @@ Public Class frmMain
     End Sub
     'Get a new version of this program
     Private Sub cmdGetLatestVersion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetLatestVersion.Click
-        UpdateMyProgram(Me, lblDownloadStatus, "https://updates.example/zips/Tools/MoveUserFolders/MoveUser.install.exe", False)
+        UpdateMyProgram(Me, lblDownloadStatus, My.Settings.UpdateURL, False)
     End Sub
 
     Private Sub EnableMyTextBox(ByRef MyTextBox As TextBox, ByVal EnableIt As Boolean)
@@ -802,7 +802,7 @@ Public Class frmMain
             GroupBoxDownload.Visible = True
             Me.Cursor = Cursors.WaitCursor
             Dim oDownloader As Downloader_class
-            Dim sDownloadThisFile As String = "https://updates.example/zips/Tools/MoveUserFolders/MoveUser.install.exe"
+            Dim sDownloadThisFile As String = My.Settings.UpdateURL
             Dim sToThisTarget As String = msTargetForDownloadUpdateFile
             ' Me.Close follows directly, so the progress bar and status label handed to the
             ' downloader belong to a form that is closing.

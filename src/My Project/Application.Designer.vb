@@ -1,0 +1,19 @@
+Namespace My
+
+    ' The application framework: frmMain is the main form, and the program ends when it closes.
+    Partial Friend Class MyApplication
+
+        <Global.System.Diagnostics.DebuggerStepThrough()>
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = False
+            Me.EnableVisualStyles = True
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerStepThrough()>
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.MoveUser.frmMain
+        End Sub
+    End Class
+End Namespace

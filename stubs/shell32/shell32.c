@@ -1,0 +1,1 @@
+int SHFileOperationA(void *p){return 1;}
