@@ -597,6 +597,7 @@ Public Class frmMain
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "{7D83EE9B-2244-4E70-B1F5-5393042AF1E4}", oMyTarget.Text)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{7D83EE9B-2244-4E70-B1F5-5393042AF1E4}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
                     ' Downloads is stored under two value names in both keys; keep them in step.
+                    DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "{374DE290-123F-4565-9164-39C4925E467B}", oMyTarget.Text)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{374DE290-123F-4565-9164-39C4925E467B}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
 
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "{7D83EE9B-2244-4E70-B1F5-5393042AF1E4}", oMyTarget.Text)

@@ -23,9 +23,10 @@ Friend Module Harness
     ''' <summary>Runs once, before the test host first reads the registry (Mono caches it).</summary>
     Friend Sub Prepare()
         If mbReady Then Return
-        Dim sRoot As String = Path.GetDirectoryName(Home)
         Assert.StartsWith("/tmp/moveuser-tests", Home)
-        If Directory.Exists(sRoot) Then Directory.Delete(sRoot, True)
+        For Each sDir As String In {Home, Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH")}
+            If Directory.Exists(sDir) Then Directory.Delete(sDir, True)
+        Next
         Directory.CreateDirectory(Home)
         Directory.CreateDirectory(Environment.GetEnvironmentVariable("TEMP"))
         Run("python3", Path.Combine(Repo, "stubs/seed-registry"))
@@ -152,6 +153,7 @@ Friend Module Ui
         Dim oForm As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = oStep.Item1 AndAlso f.Visible)
         If oForm Is Nothing Then Return
         moSteps.Dequeue()
-        oStep.Item2.Invoke(oForm)
+        ' Run after this tick, so that a dialog the step opens gets ticks of its own.
+        oForm.BeginInvoke(oStep.Item2, oForm)
     End Sub
 End Module
