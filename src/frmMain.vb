@@ -805,8 +805,7 @@ Public Class frmMain
             Dim oDownloader As Downloader_class
             Dim sDownloadThisFile As String = My.Settings.UpdateURL
             Dim sToThisTarget As String = msTargetForDownloadUpdateFile
-            ' Me.Close follows directly, so the progress bar and status label handed to the
-            ' downloader belong to a form that is closing.
+            ' The downloader returns only when the download has ended, so Me.Close comes after it.
             oDownloader = New Downloader_class(sDownloadThisFile, sToThisTarget, ProgressBar1, lblStatus, True, True, False)
             oDownloader = Nothing
             Me.Close()
