@@ -11,7 +11,7 @@ Public Class Downloader_class
     Private moProgressBar As ProgressBar
     Private moStatus As Label
     Private mbDone As Boolean = False
-    Private moError As Exception = Nothing
+    Private moError As Exception
 
     Public Sub New(ByVal sURL As String, ByVal sTarget As String, ByRef oProgressBar As ProgressBar, ByRef oStatus As Label, ByVal bDeleteOldFile As Boolean, ByVal bRunWhenDone As Boolean, ByVal bShowMessages As Boolean)
         moProgressBar = oProgressBar
@@ -38,7 +38,7 @@ Public Class Downloader_class
                 WriteToErrorLog(msModuleName, "New", moError.Message, Erl)
                 If bShowMessages Then MsgBox("Download failed: " & moError.Message)
             ElseIf File.Exists(sTarget) Then
-                If Not moProgressBar Is Nothing Then moProgressBar.Value = moProgressBar.Maximum
+                moProgressBar.Value = moProgressBar.Maximum
                 ShowStatus("Download complete")
                 If bShowMessages Then MsgBox("Download complete")
                 If bRunWhenDone Then Process.Start(sTarget)
@@ -50,22 +50,16 @@ Public Class Downloader_class
     End Sub
 
     Private Sub ShowStatus(ByVal sText As String)
-        If Not moStatus Is Nothing Then
-            moStatus.Text = sText
-            moStatus.Refresh()
-        End If
+        moStatus.Text = sText
+        moStatus.Refresh()
     End Sub
 
     Private Sub Download_ProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs)
-        If Not moProgressBar Is Nothing Then moProgressBar.Value = Math.Min(e.ProgressPercentage, moProgressBar.Maximum)
+        moProgressBar.Value = e.ProgressPercentage
     End Sub
 
     Private Sub Download_Completed(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
-        If e.Error IsNot Nothing Then
-            moError = e.Error
-        ElseIf e.Cancelled Then
-            moError = New Exception("Download cancelled")
-        End If
+        moError = e.Error
         mbDone = True
     End Sub
 End Class
