@@ -337,13 +337,11 @@ Public Class frmMain
         txtNewDesktop.Text = BackSlashAPath(sTest) & "Desktop"
         txtNewFavorites.Text = BackSlashAPath(sTest) & "Favorites"
         txtNewDownloads.Text = BackSlashAPath(sTest) & "Downloads"
-        ' Recent and SendTo defaults sit under AppData\Roaming\Microsoft\Windows\Recent, unlike
-        ' the flat layout used in PutPathsInfo.
-        txtNewRecent.Text = BackSlashAPath(sTest) & "AppData\Roaming\Microsoft\Windows\Recent\Recent"
-        txtNewSendTo.Text = BackSlashAPath(sTest) & "AppData\Roaming\Microsoft\Windows\Recent\SendTo"
+        txtNewRecent.Text = BackSlashAPath(sTest) & "AppData\Roaming\Microsoft\Windows\Recent"
+        txtNewSendTo.Text = BackSlashAPath(sTest) & "AppData\Roaming\Microsoft\Windows\SendTo"
         txtNewMyPictures.Text = BackSlashAPath(sTest) & "Pictures"
         txtNewMyMusic.Text = BackSlashAPath(sTest) & "Music"
-        txtNewMyVideos.Text = BackSlashAPath(sTest) & "Video"
+        txtNewMyVideos.Text = BackSlashAPath(sTest) & "Videos"
         cmdApply.Enabled = True
     End Sub
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -142,8 +142,8 @@ Public Class FolderTests
     Public Sub ResetToDefault_PutsNineLocationsUnderHome()
         moForm.cmdDefault.PerformClick()
         Dim h As String = Home & "\"
-        Assert.Equal({h & "Documents", h & "Desktop", h & "Favorites", h & "Downloads", h & "AppData\Roaming\Microsoft\Windows\Recent\Recent",
-                      h & "AppData\Roaming\Microsoft\Windows\Recent\SendTo", h & "Pictures", h & "Music", h & "Video"},
+        Assert.Equal({h & "Documents", h & "Desktop", h & "Favorites", h & "Downloads", h & "AppData\Roaming\Microsoft\Windows\Recent",
+                      h & "AppData\Roaming\Microsoft\Windows\SendTo", h & "Pictures", h & "Music", h & "Videos"},
                      {moForm.txtNewMyDocuments.Text, moForm.txtNewDesktop.Text, moForm.txtNewFavorites.Text, moForm.txtNewDownloads.Text, moForm.txtNewRecent.Text,
                       moForm.txtNewSendTo.Text, moForm.txtNewMyPictures.Text, moForm.txtNewMyMusic.Text, moForm.txtNewMyVideos.Text})
         Assert.True(moForm.cmdApply.Enabled)
