@@ -88,8 +88,9 @@ Public Class frmMain
 
     ''' <summary>
     ''' Passed ByRef to SHFileOperation, so field order and types form the native layout. Reordering
-    ''' or retyping a field changes what the shell reads.
+    ''' or retyping a field changes what the shell reads. The 32-bit shell packs it to 1 byte.
     ''' </summary>
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, Pack:=1)>
     Public Structure SHFILEOPSTRUCT
         ' handle of window to display UI to user
         ' required if you do not specify FOF_SILENT...zero if not
@@ -195,7 +196,7 @@ Public Class frmMain
             Dim di As System.IO.DirectoryInfo
             di = New IO.DirectoryInfo(oMyFolder.Text)
             If di.Exists Then
-                FileIO.FileSystem.RenameDirectory(oMyFolder.Text, Mid(di.FullName, 1, InStrRev(di.FullName, "\")) & "Old_" & di.Name)
+                FileIO.FileSystem.RenameDirectory(oMyFolder.Text, "Old_" & di.Name)
                 Return True
             Else
                 Return False
@@ -227,7 +228,9 @@ Public Class frmMain
             If sName.Length > 15 And sName_2.ToUpper <> "CLASSES" Then
                 ' If this read fails, sUser keeps the previous key's name, which already failed to
                 ' match, so the key is passed over.
-                sUser = My.Computer.Registry.Users.OpenSubKey(sName & "\Volatile Environment").GetValue("USERNAME").ToString
+                Dim oKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.Users.OpenSubKey(sName & "\Volatile Environment")
+                sUser = oKey.GetValue("USERNAME").ToString
+                oKey.Close()
                 If sUser = Environment.UserName Then
                     sReturnName = sName
                     Exit For
@@ -443,14 +446,14 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Steps run in this order: checkbox, non-empty target, copy, registry. Only when all pass does
-    ''' the target box turn LightGreen and an "rd /s /q" of the source get queued. Any failed step
-    ''' falls through to the implicit return of False, and the source stays in place.
+    ''' Steps run in this order: checkbox, non-empty source and target, copy, registry. Only when all
+    ''' pass does the target box turn LightGreen and an "rd /s /q" of the source get queued. Any failed
+    ''' step falls through to the implicit return of False, and the source stays in place.
     ''' </summary>
     Private Function MoveMyFolder(ByRef oSource As TextBox, ByRef oTarget As TextBox, ByRef sFlushBatchFile As String, ByRef MyCheckBox As CheckBox) As Boolean
         Try
             If MyCheckBox.Checked = True Then
-                If oTarget.Text <> "" Then
+                If oSource.Text <> "" And oTarget.Text <> "" Then
                     If CopyMyFolderWorked(oSource, oTarget) = True Then
                         If SavePathToRegistry(oTarget) = True Then
                             oTarget.BackColor = System.Drawing.Color.LightGreen

@@ -44,9 +44,10 @@ Public Class frmOfficeIcons
             If chkOutlook.Checked Then CreateDesktopShortcut(CStr(chkOutlook.Tag), "Desktop", "Outlook", "Microsoft Outlook", "", "")
             If chkPowerPoint.Checked Then CreateDesktopShortcut(CStr(chkPowerPoint.Tag), "Desktop", "Power Point", "Microsoft Power Point", "", "")
             If chkWord.Checked Then CreateDesktopShortcut(CStr(chkWord.Tag), "Desktop", "Word", "Microsoft Word", "", "")
-            Cursor = Cursors.Default
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "cmdCreateIcons_Click", ex.Message, Erl())
+        Finally
+            Cursor = Cursors.Default
         End Try
     End Sub
 End Class

@@ -63,6 +63,8 @@ Public Class frmTarget
                     ' The name added comes from the main form, not from the logged-on name used
                     ' for the suggestion.
                     sPath = (BackSlashAPath(txtPath.Text) & frmMain.txtUserName.Text).Replace("\\", "\")
+                    ' A network share keeps its leading double backslash.
+                    If txtPath.Text.StartsWith("\\") Then sPath = "\" & sPath
                 Else
                     sPath = txtPath.Text
                 End If

@@ -50,20 +50,24 @@ Public Class frmTeamsClear
         Try
             Dim currentPrincipal = My.User.CurrentPrincipal
 
-            Dim myQuery As New ManagementObjectSearcher("SELECT * FROM Win32_Process WHERE Caption = 'Teams.exe'")
-            Dim myQueryResults As ManagementObjectCollection = myQuery.Get
-            For Each myProcess As ManagementObject In myQueryResults
-                Dim args As String() = {""}      ' Create the string array.
-                ' GetOwner returns 0 on success and writes the owner's user name into args(0).
-                Dim OwnerInt As Integer = Convert.ToInt32(myProcess.InvokeMethod("GetOwner", args))
-                If OwnerInt = 0 Then
-                    ' Only the user name is compared, not the domain.
-                    If args(0) = Environment.UserName Then
-                        bRunning = True
-                        Exit Sub
-                    End If
-                End If
-            Next
+            Using myQuery As New ManagementObjectSearcher("SELECT * FROM Win32_Process WHERE Caption = 'Teams.exe'")
+                Using myQueryResults As ManagementObjectCollection = myQuery.Get
+                    For Each myProcess As ManagementObject In myQueryResults
+                        Using myProcess
+                            Dim args As String() = {""}      ' Create the string array.
+                            ' GetOwner returns 0 on success and writes the owner's user name into args(0).
+                            Dim OwnerInt As Integer = Convert.ToInt32(myProcess.InvokeMethod("GetOwner", args))
+                            If OwnerInt = 0 Then
+                                ' Only the user name is compared, not the domain.
+                                If args(0) = Environment.UserName Then
+                                    bRunning = True
+                                    Exit Sub
+                                End If
+                            End If
+                        End Using
+                    Next
+                End Using
+            End Using
 
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "TeamsIsRunning", ex.Message, Erl)
@@ -204,6 +208,7 @@ Public Class frmTeamsClear
             Next
 
         Catch ex As Exception
+            WriteToErrorLog(msModuleName, "bntKillMyTeams_Click", ex.Message, Erl)
         End Try
     End Sub
     '+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+-----+

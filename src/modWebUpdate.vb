@@ -24,14 +24,10 @@ Module modWebUpdate
 
             DeleteUpdateFile(sLocalEXE)
 
-            Dim myWebClient As WebClient = New WebClient
-
-            'download the file
-            myWebClient.DownloadFile(sSourceFileOnWeb, sLocalEXE)
-
-            'dispose of web client
-            myWebClient.Dispose()
-            myWebClient = Nothing
+            'download the file; the web client is disposed even when the download fails
+            Using myWebClient As WebClient = New WebClient
+                myWebClient.DownloadFile(sSourceFileOnWeb, sLocalEXE)
+            End Using
 
             'wait just a little bit
             Wait(1)
@@ -47,7 +43,7 @@ Module modWebUpdate
             End If
 
         Catch ex As Exception
-
+            WriteToErrorLog("modWebUpdate", "UpdateMyProgram", ex.Message, Erl)
         Finally
             MyForm.Cursor = Cursors.Default
         End Try
@@ -86,7 +82,7 @@ Module modWebUpdate
             Dim MyRand As New Random
             Dim sMyAnswer As New System.Text.StringBuilder
             For X As Integer = 1 To 8
-                Dim iPos As Integer = MyRand.Next(0, 35)
+                Dim iPos As Integer = MyRand.Next(0, sMyString.Length)
                 sMyAnswer.Append(sMyString.Substring(iPos, 1))
             Next
             sAnswer = sMyAnswer.ToString

@@ -10,6 +10,8 @@
 
 #define FO_COPY 2
 
+/* Packed to 1 byte, as the 32-bit shell32 has it and as frmMain declares it. */
+#pragma pack(push, 1)
 typedef struct {
     int hwnd;
     int wFunc;
@@ -20,6 +22,7 @@ typedef struct {
     int hNameMaps;
     const char *lpszProgressTitle;
 } SHFILEOPSTRUCTA;
+#pragma pack(pop)
 
 /* A Windows path with backslashes as a path here. */
 static char *unix_path(const char *p)

@@ -112,10 +112,15 @@ Public Class FolderTests
         File.WriteAllText(Path.Combine(sDocs, "desktop.ini"), "[.ShellClassInfo]")
         File.WriteAllText(Path.Combine(sDocs, "kept.txt"), "kept")
         moForm.chkDontMove.Checked = True
-        Apply(moForm.chkMyDocuments)
+        ' A blank present folder is neither moved, registered nor queued for deletion.
+        moForm.txtDownloads.Text = ""
+        Apply(moForm.chkMyDocuments, moForm.chkDownload)
         Assert.True(File.Exists(Path.Combine(msBase, "Documents/desktop.ini")))
         Assert.False(File.Exists(Path.Combine(msBase, "Documents/kept.txt")))
         Assert.Equal(msBase & "/Documents", Value(Registry.CurrentUser, ShellFolders, "Personal"))
+        Assert.False(Directory.Exists(Path.Combine(msBase, "Downloads")))
+        Assert.Equal(Path.Combine(Home, "Downloads"), Value(Registry.CurrentUser, ShellFolders, "{374DE290-123F-4565-9164-39C4925E467B}"))
+        Assert.DoesNotContain("rd /s /q """"", File.ReadAllText(msOldBatch))
     End Sub
 
     <Fact>
@@ -167,11 +172,16 @@ Public Class FolderTests
 
     <Fact>
     Public Sub ModifyLocation_Cancel_ChangesNothing()
+        Dim sShare As String = ""
         OnForm(Of Global.MoveUser.frmTarget)(Sub(f)
+                                                  f.txtPath.Text = "\\server\share"
+                                                  f.chkAddUser.Checked = True
+                                                  sShare = f.lblFullPath.Text
                                                   f.txtPath.Text = msBase
                                                   f.cmdCancel.PerformClick()
                                               End Sub)
         moForm.cmdModifyLocation.PerformClick()
+        Assert.Equal("\\server\share\" & moForm.txtUserName.Text, sShare)
         Assert.False(Directory.Exists(msBase))
         Assert.Equal("", moForm.txtNewMyDocuments.Text)
         Assert.False(moForm.cmdApply.Enabled)
