@@ -3,6 +3,7 @@ Imports System.IO
 Imports System.Text
 
 Module modWebUpdate
+    Private msModuleName As String = "modWebUpdate"
     'download program from site
 
     Public Function UpdateMyProgram(ByRef MyForm As Form, ByRef oStatusControl As Object, ByVal sSourceFileOnWeb As String, Optional ByVal bMakeRandomNameIntempFolder As Boolean = False) As Boolean
@@ -43,7 +44,7 @@ Module modWebUpdate
             End If
 
         Catch ex As Exception
-            WriteToErrorLog("modWebUpdate", "UpdateMyProgram", ex.Message, Erl)
+            WriteToErrorLog(msModuleName, "UpdateMyProgram", ex.Message, Erl)
         Finally
             MyForm.Cursor = Cursors.Default
         End Try

@@ -60,7 +60,10 @@ static int copy_file(const char *from, const char *to, mode_t mode)
     if (!in) return -1;
     /* A file is never copied onto itself: Windows fails that copy, and opening it for writing
      * would empty it. */
-    if (stat(from, &a) == 0 && stat(to, &b) == 0 && a.st_dev == b.st_dev && a.st_ino == b.st_ino) { fclose(in); return -1; }
+    if (stat(from, &a) == 0 && stat(to, &b) == 0 && a.st_dev == b.st_dev && a.st_ino == b.st_ino) {
+        fclose(in);
+        return -1;
+    }
     out = fopen(to, "wb");
     if (!out) { fclose(in); return -1; }
     while ((n = fread(buf, 1, sizeof buf, in)) > 0)
