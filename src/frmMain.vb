@@ -559,10 +559,10 @@ Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Tag on the target box selects the folder: 0 Documents, 1 Desktop, 2 Favorites, 3 Downloads,
-    ''' 4 Recent, 5 SendTo, 6 Pictures, 7 Music, 8 Videos, as set in the designer. CInt of an empty
-    ''' Tag is 0, so a box without a Tag rewrites the Documents entries. A Tag outside 0 to 8 writes
-    ''' nothing and still returns True.
+    ''' Tag on the target box holds the folder's FoldersEnum value: 0 Documents, 1 Desktop,
+    ''' 2 Favorites, 3 Downloads, 4 Recent, 5 SendTo, 6 Pictures, 7 Music, 8 Videos, as set in the
+    ''' designer. CInt of an empty Tag is 0, so a box without a Tag rewrites the Documents entries. A
+    ''' Tag outside 0 to 8 writes nothing and still returns True.
     ''' </summary>
     Private Function SavePathToRegistry(ByRef oMyTarget As TextBox) As Boolean
         Try
@@ -571,7 +571,7 @@ Public Class frmMain
             ' then queues no deletion for it.
             If txtUserID.Text = "" Then Return False
             Select Case CInt(oMyTarget.Tag)
-                Case 0
+                Case FoldersEnum.MyDocuments
                     ' Each case writes HKCU first, then the same values under HKEY_USERS\<ID>.
                     ' When the ID belongs to the signed-in user both paths reach the same hive, so
                     ' the values are just written twice. Shell Folders gets REG_SZ and User Shell
@@ -582,19 +582,19 @@ Public Class frmMain
 
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Personal", oMyTarget.Text)
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{F42EE2D3-909F-4907-8871-4C22FC0BF756}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
-                Case 1
+                Case FoldersEnum.Desktop
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Desktop", oMyTarget.Text)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "Desktop", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{754AC886-DF64-4CBA-86B5-F7FBF4FBCEF5}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
 
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Desktop", oMyTarget.Text)
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{754AC886-DF64-4CBA-86B5-F7FBF4FBCEF5}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
-                Case 2
+                Case FoldersEnum.Favorites
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Favorites", oMyTarget.Text)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "Favorites", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
 
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Favorites", oMyTarget.Text)
-                Case 3
+                Case FoldersEnum.Downloads
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "{7D83EE9B-2244-4E70-B1F5-5393042AF1E4}", oMyTarget.Text)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{7D83EE9B-2244-4E70-B1F5-5393042AF1E4}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
                     ' Downloads is stored under two value names in both keys; keep them in step.
@@ -606,33 +606,33 @@ Public Class frmMain
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{7D83EE9B-2244-4E70-B1F5-5393042AF1E4}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{374DE290-123F-4565-9164-39C4925E467B}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
 
-                Case 4
+                Case FoldersEnum.Recent
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Recent", oMyTarget.Text)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "Recent", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
 
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Recent", oMyTarget.Text)
-                Case 5
+                Case FoldersEnum.SendTo
                     ' Registry value names are case-insensitive, so "SendTo" here and "Sendto" in
                     ' LoadMyPaths address the same value.
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "SendTo", oMyTarget.Text)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "SendTo", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
 
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "SendTo", oMyTarget.Text)
-                Case 6
+                Case FoldersEnum.MyPictures
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "My Pictures", oMyTarget.Text)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "My Pictures", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{0DDD015D-B06C-45D5-8C4C-F59713854639}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
 
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "My Pictures", oMyTarget.Text)
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{0DDD015D-B06C-45D5-8C4C-F59713854639}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
-                Case 7
+                Case FoldersEnum.MyMusic
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "My Music", oMyTarget.Text)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "My Music", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{A0C69A99-21C8-4671-8703-7934162FCF1D}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
 
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "My Music", oMyTarget.Text)
                     DoTheWork("HKEY_USERS\" & txtUserID.Text & "\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{A0C69A99-21C8-4671-8703-7934162FCF1D}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
-                Case 8
+                Case FoldersEnum.MyVideos
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "My Video", oMyTarget.Text)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "My Video", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
                     DoTheWork("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", "{35286A68-3C57-41A1-BBB1-0EAE73D76C95}", oMyTarget.Text, Microsoft.Win32.RegistryValueKind.ExpandString)
