@@ -30,7 +30,6 @@ Public Class frmMain
             For Each sName As String In oProfiles.GetSubKeyNames
                 Using oKey As Object = oProfiles.OpenSubKey(sName)
                     Dim profilePath As String = oKey.GetValue("ProfileImagePath")
-                    Dim folderName As String = IO.Path.GetFileNameWithoutExtension(profilePath)
                     Dim o As New vpair
                     ' Takes the last segment of the profile path, and anything after a dot counts
                     ' as an extension: "C:\Users\a.b" gives "a".
@@ -73,7 +72,7 @@ Public Class frmMain
         NoRecursion_nm = &H1000
         NoCopySecurityAttributes_nm = &H800
         NoConnectedElements_nm = &H2000
-        ShowNukeWarking_nm = &H4000
+        ShowNukeWarning_nm = &H4000
     End Enum
 
     Public Enum CopyFlags_enum As Integer
@@ -218,14 +217,14 @@ Public Class frmMain
         On Error Resume Next
         Dim sUser As String = ""
         Dim sNames As String()
-        Dim sName_2 As String = ""
+        Dim sNameEnd As String = ""
         Dim sReturnName As String = ""
         sNames = My.Computer.Registry.Users.GetSubKeyNames
         For Each sName As String In sNames
-            sName_2 = sName.Substring(sName.Length - 7, 7)
+            sNameEnd = sName.Substring(sName.Length - 7, 7)
             ' A length over 15 skips short names such as ".DEFAULT", and the "CLASSES" suffix test
             ' skips the "_Classes" keys. And evaluates both sides.
-            If sName.Length > 15 And sName_2.ToUpper <> "CLASSES" Then
+            If sName.Length > 15 And sNameEnd.ToUpper <> "CLASSES" Then
                 ' If this read fails, sUser keeps the previous key's name, which already failed to
                 ' match, so the key is passed over.
                 Dim oKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.Users.OpenSubKey(sName & "\Volatile Environment")
@@ -350,7 +349,7 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim sUser As String = ""
-            sUser = My.User.Name.ToString
+            sUser = My.User.Name
             sUser = sUser.Substring(InStr(sUser, "\"))
             lblUserName.Text = Environment.UserName
             txtUserName.Text = sUser
@@ -501,8 +500,8 @@ Public Class frmMain
     Public Function CopyWithXCopy(ByVal sSource As String, ByVal sTarget As String) As Boolean
         Dim Result As Boolean = False
         Try
-            Dim sCommand3 As String = "xcopy /C/H/R/S/Y " & sSource & " " & sTarget
-            Shell(sCommand3)
+            Dim sCommand As String = "xcopy /C/H/R/S/Y " & sSource & " " & sTarget
+            Shell(sCommand)
             Result = True
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "CopyWithXCopy", ex.Message, Erl)
@@ -547,7 +546,7 @@ Public Class frmMain
                 Result = False
                 sResult = Err.LastDllError
 
-            ElseIf CBool(FileOperation.fAnyOperationsAborted) Then
+            ElseIf FileOperation.fAnyOperationsAborted Then
                 Result = False
                 sResult = "Copy failed!!!"
             End If
@@ -692,8 +691,7 @@ Public Class frmMain
     ''' Shell returns at once, and the logoff proceeds independently of this process.
     ''' </summary>
     Private Sub LogOff()
-        Dim intReturn
-        intReturn = Shell("C:\Windows\System32\shutdown.exe -l")
+        Shell("C:\Windows\System32\shutdown.exe -l")
     End Sub
 
     Private Sub cboUser_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboUser.SelectedIndexChanged
@@ -749,7 +747,7 @@ Public Class frmMain
 
     Private Sub cmdDesktopIcons_Click(sender As Object, e As EventArgs) Handles cmdDesktopIcons.Click
         Try
-            Dim intReturn = Shell("Control desk.cpl,,0")
+            Shell("Control desk.cpl,,0")
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "cmdDesktopIcons_Click", ex.Message, Erl)
         End Try
@@ -765,7 +763,7 @@ Public Class frmMain
             sContents &= "pause" & vbCrLf
             Dim sBat As String = Environment.GetFolderPath(Environment.SpecialFolder.InternetCache) & "\d.bat"
             If WriteBatchFile(sContents, sBat) = True Then
-                Dim intReturn = Shell(sBat)
+                Shell(sBat)
             End If
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "cmdDeleteTeamsStartup_Click", ex.Message, Erl)
@@ -777,7 +775,7 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdRegional_Click(sender As Object, e As EventArgs) Handles cmdRegional.Click
-        Dim intReturn As Object = Shell("control intl.cpl")
+        Shell("control intl.cpl")
     End Sub
 
     Private Sub cmdExplorer_Click(sender As Object, e As EventArgs) Handles cmdExplorer.Click

@@ -48,8 +48,6 @@ Public Class frmTeamsClear
         bRunning = False
 
         Try
-            Dim currentPrincipal = My.User.CurrentPrincipal
-
             Using myQuery As New ManagementObjectSearcher("SELECT * FROM Win32_Process WHERE Caption = 'Teams.exe'")
                 Using myQueryResults As ManagementObjectCollection = myQuery.Get
                     For Each myProcess As ManagementObject In myQueryResults
@@ -98,7 +96,6 @@ Public Class frmTeamsClear
                         Case ToDo_e.VerifyPath
                             Dim MyCheckBox As CheckBox = CType(ctrl, CheckBox)
                             VerifyMyPath(MyCheckBox)
-                            ctrl = MyCheckBox
                         Case ToDo_e.Flush
                             ' Unchecked boxes get the default colour back, which clears the
                             ' colours from an earlier run. Missing folders stay unchecked from
@@ -106,7 +103,6 @@ Public Class frmTeamsClear
                             If ctrl.Checked Then
                                 Dim MyCheckBox As CheckBox = CType(ctrl, CheckBox)
                                 Dim MyResult As Boolean = FlushMyFolder(MyCheckBox)
-                                ctrl = MyCheckBox
                                 If MyResult Then
                                     ctrl.BackColor = Color.LightGreen
                                 Else
@@ -185,9 +181,6 @@ Public Class frmTeamsClear
     Private Sub bntKillMyTeams_Click(sender As Object, e As EventArgs) Handles bntKillMyTeams.Click
         ' This is not called.
         Try
-            Dim currentPrincipal = My.User.CurrentPrincipal
-
-
             Dim myQuery As New ManagementObjectSearcher("SELECT * FROM Win32_Process WHERE Caption = 'Teams.exe'")
             Dim myQueryResults As ManagementObjectCollection = myQuery.Get
             For Each myProcess As ManagementObject In myQueryResults
@@ -196,7 +189,6 @@ Public Class frmTeamsClear
                 If OwnerInt = 0 Then
                     If args(0) = Environment.UserName Then
 
-                        Dim consistencyChecks As Integer = myProcess.Properties.Count
                         For Each proppy In myProcess.Properties
                             Debug.Print(proppy.Name & " = " & proppy.Value)
                         Next
