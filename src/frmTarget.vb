@@ -7,7 +7,7 @@ Public Class frmTarget
         Try
             mbOk = False
             Dim bFound As Boolean = False
-            Dim sUserName As String = My.User.Name.ToString
+            Dim sUserName As String = My.User.Name
             ' InStr is 1-based and Substring 0-based, so "DOMAIN\bob" gives InStr 7 and
             ' Substring(7) = "bob"; with no backslash InStr is 0 and the whole name is kept.
             sUserName = sUserName.Substring(InStr(sUserName, "\"))

@@ -19,17 +19,17 @@ Module modProgram
     Public sErrorLogFile As String = My.Application.Info.DirectoryPath & "\ErrorLog.txt"
 
     Public Function BrowseForAFolder(ByRef MyDialog As FolderBrowserDialog, Optional ByRef StartFolder As String = "") As String
-        Dim MyUDF As String = ""
+        Dim sFolder As String = ""
         Try
             MyDialog.SelectedPath = StartFolder
             MyDialog.ShowDialog()
             If MyDialog.SelectedPath <> "" Then
-                MyUDF = MyDialog.SelectedPath
+                sFolder = MyDialog.SelectedPath
             End If
         Catch ex As Exception
 
         End Try
-        Return MyUDF
+        Return sFolder
     End Function
 
 
@@ -105,7 +105,7 @@ Module modProgram
         Return sAnswer
     End Function
 
-    Public Function CreateDesktopShortcut(Optional ByVal sPathOdEXE As String = "ExtractFromRunningEXE",
+    Public Function CreateDesktopShortcut(Optional ByVal sPathOfEXE As String = "ExtractFromRunningEXE",
                                       Optional ByVal sFolderToSaveShortCutIn As String = "Desktop",
                                       Optional ByVal sNameOfShortCut As String = "ExtractFromAssemblyName",
                                       Optional ByVal sDescription As String = "ExtractFromAssemblyName",
@@ -114,8 +114,8 @@ Module modProgram
         CreateDesktopShortcut = False
         Try
 
-            If sPathOdEXE = "ExtractFromRunningEXE" Then
-                sPathOdEXE = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe"
+            If sPathOfEXE = "ExtractFromRunningEXE" Then
+                sPathOfEXE = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe"
             End If
 
             If sFolderToSaveShortCutIn = "Desktop" Then
@@ -123,7 +123,7 @@ Module modProgram
             End If
 
             If sNameOfShortCut = "ExtractFromAssemblyName" Then
-                sNameOfShortCut = My.Application.Info.AssemblyName.ToString
+                sNameOfShortCut = My.Application.Info.AssemblyName
             End If
 
             If sDescription = "ExtractFromAssemblyName" Then
@@ -134,7 +134,7 @@ Module modProgram
             sTempScript = sTempScript & "Set oWS = WScript.CreateObject(" & Chr(34) & "WScript.Shell" & Chr(34) & ")" & vbCrLf
             sTempScript = sTempScript & "sLinkFile = " & Chr(34) & sFolderToSaveShortCutIn & "\" & sNameOfShortCut & ".lnk" & Chr(34) & vbCrLf
             sTempScript = sTempScript & "Set oLink = oWS.CreateShortcut(sLinkFile)" & vbCrLf
-            sTempScript = sTempScript & "oLink.TargetPath = " & Chr(34) & sPathOdEXE & Chr(34) & vbCrLf
+            sTempScript = sTempScript & "oLink.TargetPath = " & Chr(34) & sPathOfEXE & Chr(34) & vbCrLf
             sTempScript = sTempScript & "oLink.Arguments = " & Chr(34) & Replace(sArguments, Chr(34), Chr(34) & Chr(34)) & Chr(34) & vbCrLf
             sTempScript = sTempScript & "oLink.Description = " & Chr(34) & Replace(sDescription, Chr(34), Chr(34) & Chr(34)) & Chr(34) & vbCrLf
             If sHotKey <> "" Then
