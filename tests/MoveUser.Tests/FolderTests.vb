@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports Microsoft.Win32
 
-''' <summary>Jobs 2 to 5: the folder boxes, Reset to Default, Modify Location and Apply Changes.</summary>
+''' <summary>The folder boxes, Reset to Default, Modify Location and Apply Changes.</summary>
 Public Class FolderTests
     Implements IDisposable
     Private ReadOnly moUserKeys As RegistrySnapshot

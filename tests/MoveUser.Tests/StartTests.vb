@@ -1,6 +1,6 @@
 Imports Microsoft.Win32
 
-''' <summary>Job 1: the main window shows the user, the user ID and the nine present folders.</summary>
+''' <summary>The main window shows the user, the user ID and the nine present folders.</summary>
 Public Class StartTests
     Public Sub New()
         Prepare()

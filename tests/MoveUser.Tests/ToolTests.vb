@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports Microsoft.Win32
 
-''' <summary>Jobs 8 to 13: the toolbar's desktop helpers.</summary>
+''' <summary>The toolbar's desktop helpers.</summary>
 Public Class ToolTests
     Implements IDisposable
     Private ReadOnly moForm As Global.MoveUser.frmMain

@@ -1,7 +1,7 @@
 Imports System.Net
 Imports System.Net.Sockets
 
-''' <summary>Jobs 6 and 7: Get Latest Version and the toolbar update, against the stand-in update site.</summary>
+''' <summary>Get Latest Version and the toolbar update, against the stand-in update site.</summary>
 Public Class UpdateTests
     Implements IDisposable
     Private Const InstallerPath As String = "/zips/Tools/MoveUserFolders/MoveUser.install.exe"
